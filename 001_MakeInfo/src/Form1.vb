@@ -75,7 +75,7 @@ Public Class Form1
         Dim st2 As String
         Dim st3 As String
         Dim kakuchou As String
-        st1 = TextBoxFolder.Text
+        st1 = TextBoxFolder.Text.Replace(Path.DirectorySeparatorChar, "\")
         st2 = TextBoxFile.Text
         kakuchou = TextBoxKakuchou.Text
         If kakuchou = "" Then
@@ -95,7 +95,7 @@ Public Class Form1
         ' 配列の内容を昇順にソートする
         System.Array.Sort(Of String)(strFiles)
         For Each st0 As String In strFiles
-            kakuchou = st0
+            kakuchou = st0.Replace(Path.DirectorySeparatorChar, "\")
             ' Strips the root folder to leave a relative path. Files directly in the root have no
             ' backslash left, so they are skipped.
             kakuchou = kakuchou.Replace(st1 + "\", "")

@@ -1,4 +1,4 @@
-Public Class KanjiConverter
+Public Class fnc
     ''' <summary>
     ''' Converts the first three characters, and adds a last character of 1-9 as a negative part.
     ''' For example, "1235" in "百二十三" style gives "百二十三ノ五". Characters between the third and last
@@ -69,7 +69,8 @@ Public Class KanjiConverter
                     sanji = sanji & strO1(num)
                 End If
 
-            Case "一二三"
+            Case "一二三", "一ニ三"
+                ' 003's fourth button, and so its .mta files, write this style with katakana ニ.
                 If num < 0 Then
                     sanji = "ノ"
                     num = Math.Abs(num)

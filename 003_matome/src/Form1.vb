@@ -775,12 +775,12 @@ Public Class Form1
 
             End If
             ' The previous link is made only from the second entry on, so the first page keeps the
-            ' marker. For a different thread, "../" is put before Num(I - 1).
+            ' marker. For a different thread, it links to "../" & Url(I - 1), as the next link does.
             If I > 0 And prevFile <> "" Then
                 If InfoFile.Thread(I) = InfoFile.Thread(I - 1) Then
                     temp = temp.Replace(prevFile, InfoFile.Num(I - 1))
                 Else
-                    temp = temp.Replace(prevFile, "../" & InfoFile.Num(I - 1))
+                    temp = temp.Replace(prevFile, "../" & InfoFile.Url(I - 1))
                 End If
             End If
             If setumeiFile <> "" Then
