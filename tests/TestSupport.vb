@@ -1,0 +1,41 @@
+Imports System.Reflection
+
+' The forms share one display and the programs' default instances: no two tests run at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module TestSupport
+
+    Friend ReadOnly Sjis As Text.Encoding = Text.Encoding.GetEncoding(932)
+
+    Friend Function NewFolder() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "mtmtests-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    Friend Function DataFile(ByVal name As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name)
+    End Function
+
+    ''' <summary>Writes the title-info CSV as 001_MakeInfo lays it out, in Shift-JIS.</summary>
+    Friend Function WriteInfo(ByVal dir As String, ByVal ParamArray rows As String()) As String
+        Dim file As String = Path.Combine(dir, "info.csv")
+        IO.File.WriteAllText(file, """ID"",""スレッド"",""レス番号"",""編集"",""タイトル"",""備考"",""URL""" & vbCrLf &
+                             String.Join(vbCrLf, rows) & vbCrLf, Sjis)
+        Return file
+    End Function
+
+    ''' <summary>Calls a form's own private step, as its menu or dialog would after a file is chosen.</summary>
+    Friend Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args As Object()) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
+    End Function
+
+    Friend Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
+    End Sub
+
+    Friend Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)
+    End Function
+
+End Module
