@@ -465,7 +465,13 @@ Public Class Form1
             PageNow = 2
         End If
 
-        ComboBoxPageTitle.SelectedIndex = PageNow - 2
+        If ComboBoxPageTitle.SelectedIndex = PageNow - 2 Then
+            ' Mono's combo box keeps its index when an item is inserted before it, so no
+            ' SelectedIndexChanged would come: the page is switched here.
+            PageDisp(PageNow - 1)
+        Else
+            ComboBoxPageTitle.SelectedIndex = PageNow - 2
+        End If
     End Sub
     ''' <summary>
     ''' On the last listed page, with a later info entry available, an empty page for the next info
@@ -1429,6 +1435,7 @@ Public Class Form1
         StrText.Clear()
         StrFind.Clear()
         StrReplace.Clear()
+        ComboBoxPageTitle.Items.Clear()
 
         ' フォーカス初期化
         FocusText = TextBoxMta
