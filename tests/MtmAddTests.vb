@@ -97,6 +97,34 @@ Public Class MtmAddTests
     End Sub
 
     <Fact>
+    Public Sub OutputStopsWithAMessageWhenInfoOrTemplateIsMissing()
+        Dim dir As String = NewFolder()
+        Using form As matome.Form1 = Project(dir)
+            Dim info As String = form.TextBox1.Text
+            form.TextBox1.Text = Path.Combine(dir, "none.csv")
+            Assert.Equal({"MtmAdd"}, Answering(DialogResult.OK, AddressOf form.Button4.PerformClick))
+            form.TextBox1.Text = info
+            form.TextBox2.Text = Path.Combine(dir, "none.html")
+            Assert.Equal({"MtmAdd"}, Answering(DialogResult.OK, AddressOf form.Button4.PerformClick))
+
+            Assert.False(Directory.Exists(Path.Combine(dir, "out")))
+            Assert.True(form.Button4.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAnEditedProjectAsksFirst()
+        Dim form As New matome.Form1
+        form.Show()
+        form.TextBox1.Text = "info.csv"
+
+        Assert.Equal(1, Answering(DialogResult.Cancel, AddressOf form.Close).Count)
+        Assert.True(form.Visible)
+        Assert.Equal(1, Answering(DialogResult.No, AddressOf form.Close).Count)
+        Assert.True(form.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub OutputIsOffWhileANeededFieldIsEmpty()
         Using form As New matome.Form1
             form.Show()

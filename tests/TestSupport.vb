@@ -30,6 +30,24 @@ Friend Module TestSupport
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Function
 
+    ''' <summary>Runs act, answering each message box it opens with result; returns their captions.</summary>
+    Friend Function Answering(ByVal result As DialogResult, ByVal act As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                           If box.GetType().Name.Contains("MessageBox") AndAlso box.Visible Then
+                                               captions.Add(box.Text)
+                                               box.DialogResult = result
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            act()
+        End Using
+        Return captions
+    End Function
+
     Friend Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
         target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
     End Sub
