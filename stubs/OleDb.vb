@@ -67,7 +67,7 @@ Namespace Global.System.Data.OleDb
                     End Using
                 Case "Excel"
                     For Each sheet As DataTable In ReadBook()
-                        If String.Compare(sheet.TableName & "$", tableName, True) = 0 Or String.Compare(sheet.TableName, tableName, True) = 0 Then
+                        If String.Compare(sheet.TableName & "$", tableName, True) = 0 Then
                             Return sheet
                         End If
                     Next
