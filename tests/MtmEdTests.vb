@@ -225,6 +225,40 @@ Public Class MtmEdTests
         End Using
     End Sub
 
+    Private Shared Sub Focus(ByVal box As TextBox)
+        box.FindForm().Activate()
+        box.Focus()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Opening the edit menu sets which of its items are on.</summary>
+    Private Shared Sub OpenEditMenu(ByVal form As MtmEd.Form1)
+        CallPrivate(form, "menuEdit_MouseDown", form.menuEdit, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
+
+    <Fact>
+    Public Sub EditMenuCopiesAndPastesInTheFocusedBox()
+        Using form As New MtmEd.Form1
+            form.Show()
+            LoadMta(form, Inputs(NewFolder()))
+            form.TextBoxMainText.Text = "abc"
+            Clipboard.Clear()
+            Focus(form.TextBoxMainText)
+
+            OpenEditMenu(form)
+            Assert.False(form.menuEditPaste.Enabled)
+            Assert.False(form.menuEditCopy.Enabled)
+            form.TextBoxMainText.Select(1, 1)
+            OpenEditMenu(form)
+            form.menuEditCopy.PerformClick()
+            Focus(form.TextBoxPageFind)
+            OpenEditMenu(form)
+            form.menuEditPaste.PerformClick()
+            Assert.Equal("b", form.TextBoxPageFind.Text)
+            Assert.Equal("abc", form.TextBoxMainText.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FindDialogFindsForwardAndBackInTheBody()
         Using form As New MtmEd.Form1

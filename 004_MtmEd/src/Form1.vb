@@ -125,6 +125,7 @@ Public Class Form1
         End If
 
         '初期フォーカス
+        TextBoxMta.Focus()
         FocusText = TextBoxMta
 
     End Sub
@@ -370,7 +371,7 @@ Public Class Form1
             menuEditCopy.Enabled = False
             menuEditCut.Enabled = False
         End If
-        If Clipboard.GetDataObject().GetDataPresent(DataFormats.Text) Then
+        If Clipboard.ContainsData(DataFormats.Text) Then
             menuEditPaste.Enabled = True
         Else
             menuEditPaste.Enabled = False
@@ -1152,7 +1153,7 @@ Public Class Form1
     ' Edit Paste
     Private Sub EditPaste()
 
-        If Clipboard.GetDataObject().GetDataPresent(DataFormats.Text) Then
+        If Clipboard.ContainsData(DataFormats.Text) Then
             FocusText.Paste()
         End If
 
