@@ -52,8 +52,4 @@ Friend Module TestSupport
         target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
     End Sub
 
-    Friend Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
-        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)
-    End Function
-
 End Module
