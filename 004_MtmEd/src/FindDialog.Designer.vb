@@ -52,6 +52,7 @@ Partial Class FindDialog
         Me.RadioButton1.AutoSize = True
         Me.RadioButton1.Location = New System.Drawing.Point(10, 18)
         Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(47, 16)
         Me.RadioButton1.TabIndex = 0
         Me.RadioButton1.Text = "上へ"
         Me.RadioButton1.UseVisualStyleBackColor = True
@@ -62,6 +63,7 @@ Partial Class FindDialog
         Me.RadioButton2.Checked = True
         Me.RadioButton2.Location = New System.Drawing.Point(75, 18)
         Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(47, 16)
         Me.RadioButton2.TabIndex = 1
         Me.RadioButton2.TabStop = True
         Me.RadioButton2.Text = "下へ"
