@@ -271,6 +271,7 @@ Public Class MtmEdTests
             Assert.False(form.menuEditFind.Enabled)
             Dim dialog As MtmEd.FindDialog = form.OwnedForms.OfType(Of MtmEd.FindDialog).Single()
             Assert.False(dialog.btnNext.Enabled)
+            Assert.False(dialog.RadioButton1.Bounds.IntersectsWith(dialog.RadioButton2.Bounds))
             dialog.TextBoxFind.Text = "ab"
             dialog.btnNext.PerformClick()
             dialog.btnNext.PerformClick()
