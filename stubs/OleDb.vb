@@ -122,42 +122,13 @@ Namespace Global.System.Data.OleDb
         ''' </summary>
         Private Shared Function ParseCsv(ByVal text As String) As List(Of List(Of String))
             Dim rows As New List(Of List(Of String))
-            Dim row As New List(Of String)
-            Dim field As New Text.StringBuilder()
-            Dim quoted As Boolean = False
-            Dim i As Integer = 0
-            While i < text.Length
-                Dim c As Char = text(i)
-                If quoted Then
-                    If c = """"c And i + 1 < text.Length AndAlso text(i + 1) = """"c Then
-                        field.Append(c)
-                        i += 1
-                    ElseIf c = """"c Then
-                        quoted = False
-                    Else
-                        field.Append(c)
-                    End If
-                ElseIf c = """"c Then
-                    quoted = True
-                ElseIf c = ","c Then
-                    row.Add(field.ToString())
-                    field.Clear()
-                ElseIf c = ControlChars.Lf Or c = ControlChars.Cr Then
-                    If row.Count > 0 Or field.Length > 0 Then
-                        row.Add(field.ToString())
-                        rows.Add(row)
-                    End If
-                    row = New List(Of String)
-                    field.Clear()
-                Else
-                    field.Append(c)
-                End If
-                i += 1
-            End While
-            If row.Count > 0 Or field.Length > 0 Then
-                row.Add(field.ToString())
-                rows.Add(row)
-            End If
+            Using parser As New FileIO.TextFieldParser(New IO.StringReader(text))
+                parser.SetDelimiters(",")
+                parser.TrimWhiteSpace = False
+                While Not parser.EndOfData
+                    rows.Add(New List(Of String)(parser.ReadFields()))
+                End While
+            End Using
             Return rows
         End Function
 
