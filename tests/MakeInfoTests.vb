@@ -42,8 +42,11 @@ Public Class MakeInfoTests
     <Fact>
     Public Sub ExtensionBoxTakesThreeForms()
         Dim folder As String = PageFolder()
+        IO.File.WriteAllText(Path.Combine(folder, "b", "readme"), "<title>読んで</title>", Text.Encoding.UTF8)
         Assert.Equal(4, Run(folder, ".html").Length)
-        Assert.Equal(5, Run(folder, "").Length)
+        Dim all As String() = Run(folder, "")
+        Assert.Equal(6, all.Length)
+        Assert.Contains(""""",""b"",""readme"","""",""読んで"","""",""b/readme""", all)
         Assert.Contains(""""",""a"",""memo"","""",""メモ"","""",""a/memo.txt""", Run(folder, "*.txt"))
     End Sub
 
@@ -58,6 +61,11 @@ Public Class MakeInfoTests
             Assert.True(form.ButtonExecute.Enabled)
             form.TextBoxFolder.Text = ""
             Assert.False(form.ButtonExecute.Enabled)
+
+            ' A run that fails says why and leaves the button on.
+            form.TextBoxFolder.Text = Path.Combine(NewFolder(), "none")
+            Assert.Equal({"MakeInfo"}, Answering(DialogResult.OK, AddressOf form.ButtonExecute.PerformClick))
+            Assert.True(form.ButtonExecute.Enabled)
         End Using
     End Sub
 

@@ -52,9 +52,13 @@ Public Class Form1
 
     Private Sub ButtonExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExecute.Click
         ' The button stays disabled while the run is in progress. CheckPage then turns it back on
-        ' from the field contents.
+        ' from the field contents, also after a run that failed with a message.
         ButtonExecute.Enabled = False
-        Execute()
+        Try
+            Execute()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text)
+        End Try
         CheckPage()
     End Sub
 
@@ -75,7 +79,7 @@ Public Class Form1
         Dim st2 As String
         Dim st3 As String
         Dim kakuchou As String
-        st1 = TextBoxFolder.Text.Replace(Path.DirectorySeparatorChar, "\")
+        st1 = TextBoxFolder.Text.Replace(Path.DirectorySeparatorChar, "\").TrimEnd("\"c)
         st2 = TextBoxFile.Text
         kakuchou = TextBoxKakuchou.Text
         If kakuchou = "" Then
@@ -104,8 +108,10 @@ Public Class Form1
                 If kakuchou.IndexOf("\") = kakuchou.LastIndexOf("\") Then
                     ' Builds the leading columns. For "a\b.html" this gives `"","a\b","",""`, and
                     ' the next line splits it into `"","a","b","",""`. The row's seven columns
-                    ' then match the header.
-                    st3 = """"",""" + Mid(kakuchou, 1, kakuchou.LastIndexOf(".")) + ""","""","""
+                    ' then match the header. A file without an extension keeps its whole name.
+                    Dim dot As Integer = kakuchou.LastIndexOf(".")
+                    If dot < kakuchou.IndexOf("\") Then dot = kakuchou.Length
+                    st3 = """"",""" + Mid(kakuchou, 1, dot) + ""","""","""
                     st3 = st3.Replace("\", """,""")
                     Dim strBody As String
                     Using fr As New StreamReader(st0, System.Text.Encoding.GetEncoding(CodeNum(ComboBoxCodeR.SelectedIndex)))
@@ -116,8 +122,8 @@ Public Class Form1
                         ' 検索する
                         Dim m As System.Text.RegularExpressions.Match = r.Match(strBody)
                         ' When there is no title tag, the match value is empty, so the title
-                        ' column is blank.
-                        st3 = st3 + m.Value
+                        ' column is blank. Spaces around the title go, and its quotes are doubled.
+                        st3 = st3 + m.Value.Trim().Replace("""", """""")
                     End Using
                     st3 = st3 + ""","""",""" + kakuchou.Replace("\", "/") + """"
                     tmp.Add(st3)
