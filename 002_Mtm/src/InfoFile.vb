@@ -187,6 +187,7 @@ Public Class InfoFile
             If tbframe.ShowDialog = DialogResult.OK Then
                 FileName = "tbl[" & tableview.Tablename & "]" & FileName
             End If
+            tbframe.Dispose()
         Catch ex As Exception
             Try
                 dbCon.ConnectionString = connectAccdb
@@ -205,6 +206,7 @@ Public Class InfoFile
                 If tbframe.ShowDialog = DialogResult.OK Then
                     FileName = "tbl[" & tableview.Tablename & "]" & FileName
                 End If
+                tbframe.Dispose()
             Catch ex1 As Exception
                 Dim erstr As String = ex1.Message
                 Return erstr

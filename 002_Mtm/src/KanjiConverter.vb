@@ -53,7 +53,7 @@ Public Class fnc
                 ' entries.
                 If num >= 100 Then
                     If num >= 200 Then
-                        sanji = strO1(Int(num / 100))
+                        sanji = sanji & strO1(Int(num / 100))
                     End If
                     sanji = sanji & "百"
                     num = num Mod 100
@@ -78,7 +78,7 @@ Public Class fnc
                 ' Digits are positional, with zeros shown as "０", and the hundreds digit appears
                 ' only from 100 up. For example, 105 gives 一０五 and 7 gives ０七.
                 If num >= 100 Then
-                    sanji = strO1(Int(num / 100))
+                    sanji = sanji & strO1(Int(num / 100))
                 End If
                 num = num Mod 100
                 If num < 10 Then
@@ -101,7 +101,7 @@ Public Class fnc
                 ' This follows the "百二十三" rules but uses the formal digits of strO2.
                 If num >= 100 Then
                     If num >= 200 Then
-                        sanji = strO2(Int(num / 100))
+                        sanji = sanji & strO2(Int(num / 100))
                     End If
                     sanji = sanji & "百"
                     num = num Mod 100
@@ -124,7 +124,7 @@ Public Class fnc
                 End If
                 ' Every place present is written with its digit, even 1, so 110 gives 壱百壱拾.
                 If num >= 100 Then
-                    sanji = strO2(Int(num / 100))
+                    sanji = sanji & strO2(Int(num / 100))
                     sanji = sanji & "百"
                     num = num Mod 100
                 End If
