@@ -120,6 +120,9 @@ Public Class MtmAddTests
 
         Assert.Equal(1, Answering(DialogResult.Cancel, AddressOf form.Close).Count)
         Assert.True(form.Visible)
+        ' Yes on a project never saved opens Save As; cancelling that keeps the form open.
+        Assert.Equal(2, Answering(DialogResult.Yes, AddressOf form.Close).Count)
+        Assert.True(form.Visible)
         Assert.Equal(1, Answering(DialogResult.No, AddressOf form.Close).Count)
         Assert.True(form.IsDisposed)
     End Sub

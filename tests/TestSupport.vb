@@ -30,8 +30,11 @@ Friend Module TestSupport
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Function
 
-    ''' <summary>Runs act, answering each message box it opens with result; returns their captions.</summary>
-    Friend Function Answering(ByVal result As DialogResult, ByVal act As Action) As List(Of String)
+    ''' <summary>
+    ''' Runs act, answering each message box it opens with result, and each file dialog with fileName
+    ''' and its OK button, or with Cancel when fileName is Nothing; returns their captions.
+    ''' </summary>
+    Friend Function Answering(ByVal result As DialogResult, ByVal act As Action, Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim captions As New List(Of String)
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
@@ -39,6 +42,15 @@ Friend Module TestSupport
                                            If box.GetType().Name.Contains("MessageBox") AndAlso box.Visible Then
                                                captions.Add(box.Text)
                                                box.DialogResult = result
+                                           ElseIf box.GetType().Name = "DialogForm" AndAlso box.Visible Then
+                                               ' Mono's file dialog; its file name is the one editable combo box.
+                                               captions.Add(box.Text)
+                                               If fileName Is Nothing Then
+                                                   box.DialogResult = DialogResult.Cancel
+                                               Else
+                                                   box.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                                   CType(box.AcceptButton, Button).PerformClick()
+                                               End If
                                            End If
                                        Next
                                    End Sub

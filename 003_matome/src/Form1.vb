@@ -23,8 +23,8 @@ Public Class Form1
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' Yes saves first, going through Save As if the project was never saved. Cancel keeps the
-        ' form open. No closes without saving.
+        ' Yes saves first, going through Save As if the project was never saved; a save that was
+        ' cancelled keeps the form open. Cancel keeps the form open. No closes without saving.
         If textIsDirty Then
 
             Dim result As DialogResult
@@ -32,6 +32,7 @@ Public Class Form1
 
             If result = DialogResult.Yes Then
                 Call fileSave()
+                e.Cancel = textIsDirty
             ElseIf result = DialogResult.Cancel Then
                 e.Cancel = True
             End If
