@@ -88,6 +88,12 @@ Public Class MtmEdTests
             Assert.Equal("", form.TextBoxMta.Text)
             Assert.Equal("0/0", form.LabelPage.Text)
             Assert.Equal(0, form.ComboBoxPageTitle.Items.Count)
+
+            ' Yes on closing a project never saved opens Save As; cancelling that keeps the form open.
+            form.TextBoxMta.Text = "x"
+            Assert.Equal(2, Answering(DialogResult.Yes, AddressOf form.Close).Count)
+            Assert.True(form.Visible)
+            Assert.Equal(1, Answering(DialogResult.No, AddressOf form.Close).Count)
         End Using
 
         Using form As New MtmEd.Form1
@@ -106,6 +112,41 @@ Public Class MtmEdTests
             Assert.Equal("<b>", form.TextBoxPageFind.Text)
             Assert.Equal("<strong>", form.TextBoxPageReplace.Text)
             Assert.False(form.Text.EndsWith("*"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAnMtaKeepsTheShownPagesEdits()
+        Dim mta As String = Inputs(NewFolder())
+        Using form As New MtmEd.Form1
+            form.Show()
+            LoadMta(form, mta)
+            form.TextBoxMainText.Text = "edited"
+            form.TextBoxPageFind.Text = "a"
+
+            Answering(DialogResult.OK, AddressOf form.ButtonMta.PerformClick, mta)
+
+            Assert.Equal("edited", form.TextBoxMainText.Text)
+            Assert.Equal("a", form.TextBoxPageFind.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RuleFileIsReadWithATrailingBlankLineOrWithoutItsLastSeparator()
+        Dim dir As String = NewFolder()
+        Dim blank As String = Path.Combine(dir, "blank.mtr")
+        WriteLines(blank, "検索：", "a", "区切：", "b", "区切：", "言い換え", "区切：", "")
+        Dim open As String = Path.Combine(dir, "open.mtr")
+        WriteLines(open, "検索：", "a", "区切：", "b", "区切：", "言い換え")
+        Using form As New MtmEd.Form1
+            For Each file As String In {blank, open}
+                Dim user As New ArrayList, find As New ArrayList, replace As New ArrayList
+                ' On a worker thread, so that a read that never ends fails the test instead of hanging it.
+                Assert.True(Threading.Tasks.Task.Run(Sub() CallPrivate(form, "ReadMtr", file, user, find, replace)).Wait(10000))
+                ' An empty find is a rule that ExecMtr skips.
+                Assert.Equal({"a"}, find.Cast(Of String).Where(Function(f) f <> "").ToArray())
+                Assert.Equal({"b"}, replace.Cast(Of String).Where(Function(r) r <> "").ToArray())
+            Next
         End Using
     End Sub
 
@@ -206,6 +247,11 @@ Public Class MtmEdTests
             Dim dialog As MtmEd.ReplaceDialog = form.OwnedForms.OfType(Of MtmEd.ReplaceDialog).Single()
             dialog.TextBoxFind.Text = "a"
             dialog.TextBoxReplace.Text = "A"
+            ' 次を検索 looks forward from the caret.
+            form.TextBoxMainText.Select(0, 0)
+            Assert.Empty(Answering(DialogResult.OK, AddressOf dialog.btnNext.PerformClick))
+            Assert.Equal(2, form.TextBoxMainText.SelectionStart)
+            form.TextBoxMainText.Select(form.TextBoxMainText.TextLength, 0)
             dialog.btnReplace.PerformClick()
             dialog.btnReplace.PerformClick()
             Assert.Equal("x a&lt;b&gt; x A x", form.TextBoxMainText.Text)

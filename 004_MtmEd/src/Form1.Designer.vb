@@ -242,7 +242,7 @@ Partial Class Form1
         Me.menuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuHelpAbout})
         Me.menuHelp.Name = "menuHelp"
         Me.menuHelp.Size = New System.Drawing.Size(61, 20)
-        Me.menuHelp.Text = "ヘルプ(&E)"
+        Me.menuHelp.Text = "ヘルプ(&H)"
         '
         'menuHelpAbout
         '

@@ -85,10 +85,11 @@ Public Class Form1
                                 title, _
                                 MessageBoxButtons.YesNoCancel)
 
-            ' Cancel keeps the form open; No closes it without saving.
+            ' Cancel, or a save that was cancelled, keeps the form open; No closes it without saving.
             If rSts = DialogResult.Yes Then
 
                 FileSave()
+                e.Cancel = textIsDirty
 
             ElseIf rSts = DialogResult.Cancel Then
 
@@ -189,6 +190,8 @@ Public Class Form1
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             TextBoxMta.Text = OpenFileDialog1.FileName
             ReadMta(TextBoxMta.Text)
+            ' The shown page's edits are flushed into the lists before InfoNew reloads the boxes.
+            If TextBoxMainText.Enabled Then PageDisp(PageNow)
             InfoNew("")
         End If
     End Sub
@@ -876,10 +879,10 @@ Public Class Form1
                             ' example, "a", "b", "区切：" gives "a" & vbCrLf & "b".
                             fileText = ""
                             text = objReader.ReadLine
-                            Do While text <> "区切："
+                            Do While text IsNot Nothing AndAlso text <> "区切："
                                 fileText = fileText + text
                                 text = objReader.ReadLine
-                                If text <> "区切：" Then fileText = fileText + vbCrLf
+                                If text IsNot Nothing AndAlso text <> "区切：" Then fileText = fileText + vbCrLf
                             Loop
                             User.Add(fileText)
                         End If
@@ -887,27 +890,27 @@ Public Class Form1
                         ' 検索文字列
                         fileText = ""
                         text = objReader.ReadLine
-                        Do While text <> "区切："
+                        Do While text IsNot Nothing AndAlso text <> "区切："
                             fileText = fileText + text
                             text = objReader.ReadLine
-                            If text <> "区切：" Then fileText = fileText + vbCrLf
+                            If text IsNot Nothing AndAlso text <> "区切：" Then fileText = fileText + vbCrLf
                         Loop
                         Find.Add(fileText)
 
                         ' 置換文字列
                         fileText = ""
                         text = objReader.ReadLine
-                        Do While text <> "区切："
+                        Do While text IsNot Nothing AndAlso text <> "区切："
                             fileText = fileText + text
                             text = objReader.ReadLine
-                            If text <> "区切：" Then fileText = fileText + vbCrLf
+                            If text IsNot Nothing AndAlso text <> "区切：" Then fileText = fileText + vbCrLf
                         Loop
                         Replace.Add(fileText)
 
                         ' コメント
                         text = objReader.ReadLine
                         ' The comment block is read and discarded.
-                        Do While text <> "区切："
+                        Do While text IsNot Nothing AndAlso text <> "区切："
                             text = objReader.ReadLine
                         Loop
 

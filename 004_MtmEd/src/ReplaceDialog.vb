@@ -72,7 +72,7 @@ Public Class ReplaceDialog
         ' was set by TextChanged.
         If Me.StrFindText.Length > 0 Then
             CType(Me.Owner, Form1).StrFindText = Me.StrFindText
-            CType(Me.Owner, Form1).EditFindPrev()
+            CType(Me.Owner, Form1).EditFindNext()
         End If
     End Sub
     '-----------------------------------------------------------------------------
