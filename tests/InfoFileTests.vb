@@ -17,7 +17,7 @@ Public Class InfoFileTests
         Assert.Equal("2/c.html", info.Url(2))
         Assert.Equal("2", info.Thread(2))
         Assert.Equal("c.html", info.Num(2))
-        Assert.Equal({False, True, True}, {info.Flg(0), info.Flg(1), info.Flg(2)})
+        Assert.Equal({False, True, True}, {info.IsEdited(0), info.IsEdited(1), info.IsEdited(2)})
         Assert.Equal(2, info.IndexOfId("8"))
         Assert.Equal(-1, info.IndexOfId("9"))
         Assert.Equal("", info.Title(3))
@@ -33,7 +33,7 @@ Public Class InfoFileTests
         Assert.Equal("3", info.Id(2))
         Assert.Equal("三番", info.Title(2))
         Assert.Equal("2", info.Thread(2))
-        Assert.Equal({True, False, True}, {info.Flg(0), info.Flg(1), info.Flg(2)})
+        Assert.Equal({True, False, True}, {info.IsEdited(0), info.IsEdited(1), info.IsEdited(2)})
     End Sub
 
     <Fact>

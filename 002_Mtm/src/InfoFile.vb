@@ -134,7 +134,7 @@ Public Class InfoFile
         Return Mid(Url(Index), InStr(Url(Index), "/") + 1)
     End Function
 
-    Function Flg(ByVal Index As Integer) As Boolean
+    Function IsEdited(ByVal Index As Integer) As Boolean
         If Index >= Count Or Index < 0 Then Return False
         ' Access sources are read as a boolean. Other sources count any non-empty text as edited.
         If kakuchousi = ".mdb" Then

@@ -1,4 +1,4 @@
-Public Class fnc
+Public Class KanjiConverter
     ''' <summary>
     ''' Converts the first three characters, and adds a last character of 1-9 as a negative part.
     ''' For example, "1235" in "百二十三" style gives "百二十三ノ五". Characters between the third and last

@@ -748,7 +748,7 @@ Public Class Form1
         temp2 = ""
         'ほんへ
         For I = 0 To Z
-            If (InfoFile.Flg(I) = False) Then
+            If (InfoFile.IsEdited(I) = False) Then
                 Continue For
             End If
 
@@ -764,8 +764,8 @@ Public Class Form1
                 temp = temp.Replace(titleStr, InfoFile.Title(I))
             End If
             ' The next link is made only for entries before the last one, so the last page keeps
-            ' the marker as written. The neighbour is taken at I + 1 even when that entry's Flg is
-            ' False. Within the same thread it links to Num(I + 1) in the same folder; otherwise
+            ' the marker as written. The neighbour is taken at I + 1 even when that entry is not
+            ' edited. Within the same thread it links to Num(I + 1) in the same folder; otherwise
             ' it links to "../" & Url(I + 1).
             If I < Z And nextFile <> "" Then
                 If InfoFile.Thread(I) = InfoFile.Thread(I + 1) Then
@@ -785,7 +785,7 @@ Public Class Form1
                 End If
             End If
             If setumeiFile <> "" Then
-                temp = temp.Replace(setumeiFile, Mtm.fnc.suremoji(InfoFile.Thread(I), setumei2))
+                temp = temp.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
             End If
 
 
@@ -816,7 +816,7 @@ Public Class Form1
                         End Using
 
                         If setumeiFile <> "" Then
-                            menu1Text = menu1Text.Replace(setumeiFile, Mtm.fnc.suremoji(InfoFile.Thread(I), setumei2))
+                            menu1Text = menu1Text.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
                         End If
 
                         Using sw2 As New System.IO.StreamWriter(menu1File, True, System.Text.Encoding.GetEncoding(thereNum))
@@ -835,7 +835,7 @@ Public Class Form1
                         End Using
 
                         If setumeiFile <> "" Then
-                            menu2Text = menu2Text.Replace(setumeiFile, Mtm.fnc.suremoji(InfoFile.Thread(I), setumei2))
+                            menu2Text = menu2Text.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
                         End If
 
                         Using sw2 As New System.IO.StreamWriter(menu2File, True, System.Text.Encoding.GetEncoding(thereNum))
@@ -865,12 +865,12 @@ Public Class Form1
         If pageMax <> 0 And OUTCSV <> "" Then
 
             ' The CSV is rewritten in full on each run (append is False) and lists only entries
-            ' whose Flg is True. Each line has three quoted fields, Id, Title and Url, so Id 7
+            ' whose IsEdited is True. Each line has three quoted fields, Id, Title and Url, so Id 7
             ' gives a line beginning "7",.
             Using sw2 As New System.IO.StreamWriter(OUTCSV, False, System.Text.Encoding.GetEncoding(outCode))
 
                 For I = 0 To pageMax - 1
-                    If (InfoFile.Flg(I) = False) Then
+                    If (InfoFile.IsEdited(I) = False) Then
                         Continue For
                     End If
 

@@ -1043,7 +1043,7 @@ Public Class Form1
                         ID = info.Id(position)
 
                         ' インデックス更新が必要な場合更新
-                        If info.Flg(position) = True Then
+                        If info.IsEdited(position) = True Then
                             If ID = IndexId(count) Then ' そのままインデックス更新
                                 IndexTitle(count) = "*" + info.Title(position) + "：" + info.Url(position)
                             Else ' 間に新といアイテム挿入
@@ -1063,7 +1063,7 @@ Public Class Form1
                         End If
                     Else
 
-                        If info.Flg(position) = True Then
+                        If info.IsEdited(position) = True Then
 
                             ' 新といアイテムは後ろにA追加
                             IndexNum.Add(position)
@@ -1672,7 +1672,7 @@ Public Class Form1
             For hold = 0 To cnt
 
                 ' 更新不要なら次へ
-                If info.Flg(hold) = False Then
+                If info.IsEdited(hold) = False Then
                     Continue For
                 End If
 
@@ -1831,7 +1831,7 @@ Public Class Form1
                 Using sw As New System.IO.StreamWriter(MtaInfo("titlefile").ToString, False, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("titlecode")))))
                     For hold = 0 To cnt
 
-                        If info.Flg(hold) = True Then
+                        If info.IsEdited(hold) = True Then
                             ' One line per flagged entry, e.g. "p01","Intro","a/p01.html", written
                             ' with the titlecode encoding.
                             bodyText = """" + info.Id(hold) + """,""" + info.Title(hold) + """,""" + info.Url(hold) + """"
@@ -1900,7 +1900,7 @@ Public Class Form1
         ' thread
         If MtaInfo("threadstr") <> Nothing Then
             ' threadstyle must be present whenever threadstr is, because ToString is called on it.
-            replacestr = Mtm.fnc.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)
+            replacestr = Mtm.KanjiConverter.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)
 
             ExecMta = ExecMta.Replace(CStr(MtaInfo("threadstr")), replacestr)
         End If
@@ -1960,11 +1960,11 @@ Public Class Form1
 
             ' 現在フォルダ設定
             Userstr = Userstr.Replace("#thread", _
-                        Regex.Escape(Mtm.fnc.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)))
+                        Regex.Escape(Mtm.KanjiConverter.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)))
             findstr = findstr.Replace("#thread", _
-                        Regex.Escape(Mtm.fnc.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)))
+                        Regex.Escape(Mtm.KanjiConverter.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString)))
             Replacestr = Replacestr.Replace("#thread", _
-                         Mtm.fnc.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString))
+                         Mtm.KanjiConverter.suremoji(info.Thread(InfoIndex), MtaInfo("threadstyle").ToString))
 
             ' 現在ページ設定
             Userstr = Userstr.Replace("#urlnow", _
