@@ -146,7 +146,7 @@ Public Class MtmAddTests
     <Fact>
     Public Sub HelpShowsTheVersion()
         Dim shown As String = Nothing
-        Dim box As matome.Avout = matome.My.MyProject.Forms.Avout
+        Dim box As matome.About = matome.My.MyProject.Forms.About
         AddHandler box.Shown, Sub()
                                   shown = box.LabelName.Text & " " & box.LabelVersion.Text
                                   box.Close()

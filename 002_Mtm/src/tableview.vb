@@ -1,7 +1,7 @@
 Public Class tableview
     Public Shared Tablename As String
     Public Shared TableNames As New ArrayList
-    Private Sub tavleviw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub tableview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each tbstr As String In TableNames
             ListBox1.Items.Add(tbstr)
         Next

@@ -613,7 +613,7 @@ Public Class Form1
 
     Private Sub helpAbout()
 
-        Avout.ShowDialog()
+        About.ShowDialog()
 
     End Sub
 

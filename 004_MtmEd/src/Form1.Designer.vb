@@ -60,7 +60,7 @@ Partial Class Form1
         Me.tbMakeReplace = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.tbMoveFirst = New System.Windows.Forms.ToolStripButton
-        Me.tvMovePrevious = New System.Windows.Forms.ToolStripButton
+        Me.tbMovePrevious = New System.Windows.Forms.ToolStripButton
         Me.tbMoveNext = New System.Windows.Forms.ToolStripButton
         Me.tbMoveLast = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
@@ -253,7 +253,7 @@ Partial Class Form1
         'ToolStrip1
         '
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbFileNew, Me.tbFileOpen, Me.tbFileSave, Me.toolStripSeparator, Me.tbEditCut, Me.tbEditCopy, Me.tbEditPaste, Me.toolStripSeparator1, Me.tbEditFind, Me.tbEditReplace, Me.tbReplaceHutougou, Me.tbMakeReplace, Me.ToolStripSeparator2, Me.tbMoveFirst, Me.tvMovePrevious, Me.tbMoveNext, Me.tbMoveLast, Me.ToolStripSeparator3, Me.tbClearPage, Me.ToolStripSeparator4, Me.tbInfoNew, Me.ToolStripSeparator5})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbFileNew, Me.tbFileOpen, Me.tbFileSave, Me.toolStripSeparator, Me.tbEditCut, Me.tbEditCopy, Me.tbEditPaste, Me.toolStripSeparator1, Me.tbEditFind, Me.tbEditReplace, Me.tbReplaceHutougou, Me.tbMakeReplace, Me.ToolStripSeparator2, Me.tbMoveFirst, Me.tbMovePrevious, Me.tbMoveNext, Me.tbMoveLast, Me.ToolStripSeparator3, Me.tbClearPage, Me.ToolStripSeparator4, Me.tbInfoNew, Me.ToolStripSeparator5})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -391,16 +391,16 @@ Partial Class Form1
         Me.tbMoveFirst.Text = "ToolStripButton3"
         Me.tbMoveFirst.ToolTipText = "最初のページへ移動"
         '
-        'tvMovePrevious
+        'tbMovePrevious
         '
-        Me.tvMovePrevious.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tvMovePrevious.Image = CType(resources.GetObject("tvMovePrevious.Image"), System.Drawing.Image)
-        Me.tvMovePrevious.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tvMovePrevious.Name = "tvMovePrevious"
-        Me.tvMovePrevious.Size = New System.Drawing.Size(23, 22)
-        Me.tvMovePrevious.Tag = "MovePrevious"
-        Me.tvMovePrevious.Text = "ToolStripButton4"
-        Me.tvMovePrevious.ToolTipText = "前のページへ移動"
+        Me.tbMovePrevious.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tbMovePrevious.Image = CType(resources.GetObject("tbMovePrevious.Image"), System.Drawing.Image)
+        Me.tbMovePrevious.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tbMovePrevious.Name = "tbMovePrevious"
+        Me.tbMovePrevious.Size = New System.Drawing.Size(23, 22)
+        Me.tbMovePrevious.Tag = "MovePrevious"
+        Me.tbMovePrevious.Text = "ToolStripButton4"
+        Me.tbMovePrevious.ToolTipText = "前のページへ移動"
         '
         'tbMoveNext
         '
@@ -853,7 +853,7 @@ Partial Class Form1
     Friend WithEvents ComboBoxPageTitle As System.Windows.Forms.ComboBox
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tbMoveFirst As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tvMovePrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbMovePrevious As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbMoveNext As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbMoveLast As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
