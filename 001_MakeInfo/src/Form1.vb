@@ -76,11 +76,9 @@ Public Class Form1
         Dim tmp As ArrayList = New ArrayList()
         Dim r As System.Text.RegularExpressions.Regex
         Dim st1 As String
-        Dim st2 As String
         Dim st3 As String
         Dim kakuchou As String
         st1 = TextBoxFolder.Text.Replace(Path.DirectorySeparatorChar, "\").TrimEnd("\"c)
-        st2 = TextBoxFile.Text
         kakuchou = TextBoxKakuchou.Text
         If kakuchou = "" Then
             kakuchou = "*.*"

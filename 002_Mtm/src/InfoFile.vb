@@ -2,8 +2,6 @@ Imports System.Data.OleDb
 Imports System.IO
 
 Public Class InfoFile
-    Dim dbconnect As New OleDbConnection
-    Dim dbdata As New DataTable
     Dim dbCon As New OleDbConnection
     Dim dbCmd As New OleDbCommand
     Dim dbAdp As New OleDbDataAdapter
@@ -56,7 +54,6 @@ Public Class InfoFile
                 connectAccdb = connectAccdb & accFile & ";Extended Properties='Text;HDR=YES;FMT=Delimited'"
         End Select
 
-        Dim erstr As String
         ' The Jet provider is tried first and the ACE provider second. Open returns False only
         ' when both fail.
         Try
@@ -70,8 +67,6 @@ Public Class InfoFile
             dbAdp.Fill(dbDat)
         Catch ex As Exception
             Try
-                erstr = ex.Message
-
                 dbCon.ConnectionString = connectAccdb
                 dbCmd.Connection = dbCon
                 dbCmd.CommandText = "SELECT ID, タイトル, URL, 編集 FROM " & acNmData
@@ -80,7 +75,6 @@ Public Class InfoFile
                 dbDat.Clear()
                 dbAdp.Fill(dbDat)
             Catch ex1 As Exception
-                erstr = ex.Message & ex1.Message
                 Return False
             End Try
         End Try
@@ -208,8 +202,7 @@ Public Class InfoFile
                 End If
                 tbframe.Dispose()
             Catch ex1 As Exception
-                Dim erstr As String = ex1.Message
-                Return erstr
+                Return ex1.Message
             End Try
         End Try
 

@@ -174,7 +174,6 @@ Public Class Form1
     End Sub
 
     Private Sub FileOpen()
-        Dim fileName As String
 
         If textIsDirty Then
             Dim result As DialogResult
@@ -629,8 +628,6 @@ Public Class Form1
 
         Dim I As Integer
         Dim Z As Integer
-        Dim W As Integer
-        Dim Z2 As Integer
 
         Dim INFILE As String
         Dim outCode As Integer
@@ -641,7 +638,6 @@ Public Class Form1
         Dim OUTDIR As String
         Dim OUTCSV As String
         Dim thereNum As Integer
-        Dim flg As Boolean
         Dim titleStr As String
         Dim csvLine As String
 
@@ -654,17 +650,9 @@ Public Class Form1
         Dim menu2File As String
         Dim menu2Text As String
 
-        Dim nextS As String
-        Dim prevS As String
         Dim setumei2 As String
-        Dim setumei3 As String
 
         Dim ot As String
-        Dim flg2 As Boolean
-        Dim s As String
-        Dim s2 As String
-        Dim sr As System.IO.StreamReader
-        Dim sw As System.IO.StreamWriter
 
         ' The button is disabled for the run and re-enabled on each early return and at the end,
         ' so a second click cannot start another run.

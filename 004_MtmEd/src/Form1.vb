@@ -439,7 +439,6 @@ Public Class Form1
     End Sub
 
     Private Sub ComboBoxPageTitle_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxPageTitle.SelectedIndexChanged
-        Dim num As Integer = ComboBoxPageTitle.SelectedIndex
         ' SelectedIndex is 0-based and pages are 1-based.
         PageDisp(ComboBoxPageTitle.SelectedIndex + 1)
     End Sub
@@ -990,7 +989,6 @@ Public Class Form1
         Dim InfoCount As Integer
         Dim danger As Integer
         Dim count As Integer
-        Dim oldID As String
         Dim ID As String
         Dim position As Integer
 
@@ -1034,8 +1032,6 @@ Public Class Form1
                 ' inserted at 0. B then matches IndexId(1). C lies past the end and is appended.
                 ' The result is [*A, B, *C].
                 For position = 0 To (InfoCount - 1)
-
-                    oldID = ""
 
                     If IndexId.Count > count Then
 
