@@ -623,7 +623,7 @@ Public Class Form1
         Dim InfoFile As Mtm.InfoFile
 
         Dim temp As String
-        Dim temp2 As String
+        Dim lastDir As String
         Dim dir As String
 
         Dim I As Integer
@@ -633,26 +633,26 @@ Public Class Form1
         Dim outCode As Integer
 
         Dim TEMPLATE As String
-        Dim MEUFILE As String
-        Dim MEMFILE As String
+        Dim MENU1TEMPLATE As String
+        Dim MENU2TEMPLATE As String
         Dim OUTDIR As String
         Dim OUTCSV As String
-        Dim thereNum As Integer
+        Dim templateCode As Integer
         Dim titleStr As String
         Dim csvLine As String
 
         Dim nextFile As String
         Dim prevFile As String
-        Dim setumeiFile As String
+        Dim threadStr As String
 
         Dim menu1File As String
         Dim menu1Text As String
         Dim menu2File As String
         Dim menu2Text As String
 
-        Dim setumei2 As String
+        Dim threadStyle As String
 
-        Dim ot As String
+        Dim templateText As String
 
         ' The button is disabled for the run and re-enabled on each early return and at the end,
         ' so a second click cannot start another run.
@@ -662,9 +662,9 @@ Public Class Form1
         outCode = codeNum(ComboBox1.SelectedIndex)
 
         TEMPLATE = TextBox2.Text
-        MEUFILE = TextBox10.Text
-        MEMFILE = TextBox11.Text
-        thereNum = codeNum(ComboBox2.SelectedIndex)
+        MENU1TEMPLATE = TextBox10.Text
+        MENU2TEMPLATE = TextBox11.Text
+        templateCode = codeNum(ComboBox2.SelectedIndex)
         OUTDIR = TextBox3.Text
         OUTCSV = TextBox9.Text
 
@@ -672,30 +672,30 @@ Public Class Form1
         titleStr = TextBox5.Text
         nextFile = TextBox6.Text
         prevFile = TextBox7.Text
-        setumeiFile = TextBox8.Text
+        threadStr = TextBox8.Text
 
         ' One trailing backslash is dropped from the thread marker, so "abc\" becomes "abc".
-        If (Strings.Right(setumeiFile, 1) = "\") Then
-            setumeiFile = Mid(setumeiFile, 1, Len(setumeiFile) - 1)
+        If (Strings.Right(threadStr, 1) = "\") Then
+            threadStr = Mid(threadStr, 1, Len(threadStr) - 1)
         End If
 
         ' This starts as RadioButton1's text and is replaced by whichever button is checked. The
         ' resulting text is passed to suremoji together with the thread value.
-        setumei2 = RadioButton1.Text
+        threadStyle = RadioButton1.Text
         If (RadioButton2.Checked) Then
-            setumei2 = RadioButton2.Text
+            threadStyle = RadioButton2.Text
         End If
         If (RadioButton3.Checked) Then
-            setumei2 = RadioButton3.Text
+            threadStyle = RadioButton3.Text
         End If
         If (RadioButton4.Checked) Then
-            setumei2 = RadioButton4.Text
+            threadStyle = RadioButton4.Text
         End If
         If (RadioButton5.Checked) Then
-            setumei2 = RadioButton5.Text
+            threadStyle = RadioButton5.Text
         End If
         If (RadioButton6.Checked) Then
-            setumei2 = RadioButton6.Text
+            threadStyle = RadioButton6.Text
         End If
 
         InfoFile = New Mtm.InfoFile
@@ -729,11 +729,11 @@ Public Class Form1
 
         ' The template and menus are read, and all pages written, in the ComboBox2 encoding; only
         ' the CSV uses ComboBox1's.
-        Using rs As New System.IO.StreamReader(TEMPLATE, System.Text.Encoding.GetEncoding(thereNum))
-            ot = rs.ReadToEnd
+        Using rs As New System.IO.StreamReader(TEMPLATE, System.Text.Encoding.GetEncoding(templateCode))
+            templateText = rs.ReadToEnd
         End Using
 
-        temp2 = ""
+        lastDir = ""
         'ほんへ
         For I = 0 To Z
             If (InfoFile.IsEdited(I) = False) Then
@@ -742,7 +742,7 @@ Public Class Form1
 
             ' The template is read once before the loop, and each page starts from a fresh copy of
             ' it, so one entry's replacements never carry into the next page.
-            temp = ot
+            temp = templateText
             ' Replacements run in this order on the same text, so a marker string that turns up
             ' inside an inserted ID or title is itself replaced by the later steps.
             If pageNum <> "" Then
@@ -772,8 +772,8 @@ Public Class Form1
                     temp = temp.Replace(prevFile, "../" & InfoFile.Url(I - 1))
                 End If
             End If
-            If setumeiFile <> "" Then
-                temp = temp.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
+            If threadStr <> "" Then
+                temp = temp.Replace(threadStr, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), threadStyle))
             End If
 
 
@@ -781,52 +781,52 @@ Public Class Form1
             ' is needed.
             dir = OUTDIR & "\" & InfoFile.Thread(I)
 
-            ' temp2 holds the last folder handled, so folders are created and menus copied only
+            ' lastDir holds the last folder handled, so folders are created and menus copied only
             ' when the thread changes between consecutive entries. A thread that comes back later
             ' passes through here again, but the existence checks below stop anything from being
             ' written twice.
-            If dir <> temp2 Then
+            If dir <> lastDir Then
                 If Not My.Computer.FileSystem.DirectoryExists(dir) Then
                     My.Computer.FileSystem.CreateDirectory(dir)
                 End If
 
-                temp2 = dir
+                lastDir = dir
                 '前後頁
-                If MEUFILE <> "" Then
-                    menu1File = dir & "\" & System.IO.Path.GetFileName(MEUFILE)
+                If MENU1TEMPLATE <> "" Then
+                    menu1File = dir & "\" & System.IO.Path.GetFileName(MENU1TEMPLATE)
 
                     ' Menu copies are written only when absent, so an existing menu in the thread
                     ' folder is never overwritten. The copy gets this thread's formatted number in
                     ' place of the thread marker.
                     If Not My.Computer.FileSystem.FileExists(menu1File) Then
-                        Using rs As New System.IO.StreamReader(MEUFILE, System.Text.Encoding.GetEncoding(thereNum))
+                        Using rs As New System.IO.StreamReader(MENU1TEMPLATE, System.Text.Encoding.GetEncoding(templateCode))
                             menu1Text = rs.ReadToEnd
                         End Using
 
-                        If setumeiFile <> "" Then
-                            menu1Text = menu1Text.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
+                        If threadStr <> "" Then
+                            menu1Text = menu1Text.Replace(threadStr, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), threadStyle))
                         End If
 
-                        Using sw2 As New System.IO.StreamWriter(menu1File, True, System.Text.Encoding.GetEncoding(thereNum))
+                        Using sw2 As New System.IO.StreamWriter(menu1File, True, System.Text.Encoding.GetEncoding(templateCode))
                             sw2.Write(menu1Text)
 
                         End Using
                     End If
                 End If
 
-                If MEMFILE <> "" Then
-                    menu2File = dir & "\" & System.IO.Path.GetFileName(MEMFILE)
+                If MENU2TEMPLATE <> "" Then
+                    menu2File = dir & "\" & System.IO.Path.GetFileName(MENU2TEMPLATE)
 
                     If Not My.Computer.FileSystem.FileExists(menu2File) Then
-                        Using rs As New System.IO.StreamReader(MEMFILE, System.Text.Encoding.GetEncoding(thereNum))
+                        Using rs As New System.IO.StreamReader(MENU2TEMPLATE, System.Text.Encoding.GetEncoding(templateCode))
                             menu2Text = rs.ReadToEnd
                         End Using
 
-                        If setumeiFile <> "" Then
-                            menu2Text = menu2Text.Replace(setumeiFile, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), setumei2))
+                        If threadStr <> "" Then
+                            menu2Text = menu2Text.Replace(threadStr, Mtm.KanjiConverter.suremoji(InfoFile.Thread(I), threadStyle))
                         End If
 
-                        Using sw2 As New System.IO.StreamWriter(menu2File, True, System.Text.Encoding.GetEncoding(thereNum))
+                        Using sw2 As New System.IO.StreamWriter(menu2File, True, System.Text.Encoding.GetEncoding(templateCode))
                             sw2.Write(menu2Text)
 
                         End Using
@@ -841,7 +841,7 @@ Public Class Form1
             ' pages keep the links they were first written with.
             If Not My.Computer.FileSystem.FileExists(dir & "\" & InfoFile.Num(I)) Then
 
-                Using sw2 As New System.IO.StreamWriter(dir & "\" & InfoFile.Num(I), True, System.Text.Encoding.GetEncoding(thereNum))
+                Using sw2 As New System.IO.StreamWriter(dir & "\" & InfoFile.Num(I), True, System.Text.Encoding.GetEncoding(templateCode))
                     sw2.Write(temp)
                 End Using
             End If
