@@ -679,22 +679,22 @@ Public Class Form1
             ' 見出しID
             fileText = fileText + "見項：" + IndexId(PageNow - 1).ToString + vbCrLf
 
-            Dim var As Integer = -1
+            Dim pageIndex As Integer = -1
             For Each str As String In IndexId
 
-                var = var + 1
+                pageIndex = pageIndex + 1
 
-                If StrFind(var).ToString = "" And _
-                    StrReplace(var).ToString = "" And _
-                    StrText(var).ToString = "" Then
+                If StrFind(pageIndex).ToString = "" And _
+                    StrReplace(pageIndex).ToString = "" And _
+                    StrText(pageIndex).ToString = "" Then
                 Else
 
                     fileText = fileText + _
-                                            "本文：" + str + ":" + info.Title(CInt(IndexNum(var))) + vbCrLf
+                                            "本文：" + str + ":" + info.Title(CInt(IndexNum(pageIndex))) + vbCrLf
 
-                    fileText = fileText + StrFind(var).ToString + vbCrLf
-                    fileText = fileText + StrReplace(var).ToString + vbCrLf
-                    fileText = fileText + StrText(var).ToString + vbCrLf
+                    fileText = fileText + StrFind(pageIndex).ToString + vbCrLf
+                    fileText = fileText + StrReplace(pageIndex).ToString + vbCrLf
+                    fileText = fileText + StrText(pageIndex).ToString + vbCrLf
                     fileText = fileText + "区切：" + vbCrLf
 
 
@@ -987,7 +987,7 @@ Public Class Form1
     Private Sub InfoNew(ByVal view As String)
 
         Dim InfoCount As Integer
-        Dim danger As Integer
+        Dim pageIndex As Integer
         Dim count As Integer
         Dim ID As String
         Dim position As Integer
@@ -996,28 +996,28 @@ Public Class Form1
 
             ' 読み込んだインデックスにおいて存在しないものを削除
             InfoCount = IndexId.Count
-            ' danger advances only when a page is kept, because RemoveAt shifts the next page into
-            ' the same slot. All six parallel lists must be removed together.
+            ' pageIndex advances only when a page is kept, because RemoveAt shifts the next page
+            ' into the same slot. All six parallel lists must be removed together.
             If InfoCount >= 0 Then
-                danger = 0
-                While InfoCount > danger
+                pageIndex = 0
+                While InfoCount > pageIndex
                     ' 現ファイル検索
-                    count = info.IndexOfId(IndexId(danger).ToString)
+                    count = info.IndexOfId(IndexId(pageIndex).ToString)
 
                     ' 存在しない場合クリア
                     If count = -1 Then
-                        IndexId.RemoveAt(danger)
-                        IndexNum.RemoveAt(danger)
-                        IndexTitle.RemoveAt(danger)
-                        StrText.RemoveAt(danger)
-                        StrFind.RemoveAt(danger)
-                        StrReplace.RemoveAt(danger)
+                        IndexId.RemoveAt(pageIndex)
+                        IndexNum.RemoveAt(pageIndex)
+                        IndexTitle.RemoveAt(pageIndex)
+                        StrText.RemoveAt(pageIndex)
+                        StrFind.RemoveAt(pageIndex)
+                        StrReplace.RemoveAt(pageIndex)
                         InfoCount = IndexId.Count
                     Else
                         ' インデックス更新
-                        IndexNum(danger) = count
-                        IndexTitle(danger) = info.Title(CInt(IndexNum(danger))) + "：" + info.Url(CInt(IndexNum(danger)))
-                        danger = danger + 1
+                        IndexNum(pageIndex) = count
+                        IndexTitle(pageIndex) = info.Title(CInt(IndexNum(pageIndex))) + "：" + info.Url(CInt(IndexNum(pageIndex)))
+                        pageIndex = pageIndex + 1
                     End If
                 End While
             End If
@@ -1599,7 +1599,7 @@ Public Class Form1
 
         ' 変数定義
         Dim cnt As Integer
-        Dim hold As Integer
+        Dim infoIndex As Integer
         Dim pos As Integer
 
         Dim Menu1Name As String
@@ -1665,15 +1665,15 @@ Public Class Form1
 
         If cnt >= 0 Then
             old = ""
-            For hold = 0 To cnt
+            For infoIndex = 0 To cnt
 
                 ' 更新不要なら次へ
-                If info.IsEdited(hold) = False Then
+                If info.IsEdited(infoIndex) = False Then
                     Continue For
                 End If
 
                 ' thread設定
-                thread = outname + info.Thread(hold)
+                thread = outname + info.Thread(infoIndex)
 
                 ' フォルダ変更処理
                 If thread <> old Then
@@ -1724,7 +1724,7 @@ Public Class Form1
                                               MtaInfo("menu1").ToString, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
                                 Menu1Text = sr.ReadToEnd()
                             End Using
-                            Menu1Text = ExecMta(Menu1Text, hold)
+                            Menu1Text = ExecMta(Menu1Text, infoIndex)
                         End If
                     End If
 
@@ -1740,7 +1740,7 @@ Public Class Form1
                                               MtaInfo("menu2").ToString, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
                                 Menu2Text = sr.ReadToEnd()
                             End Using
-                            Menu2Text = ExecMta(Menu2Text, hold)
+                            Menu2Text = ExecMta(Menu2Text, infoIndex)
                         End If
 
                     End If
@@ -1748,39 +1748,39 @@ Public Class Form1
                 End If
 
                 ' 基本テキスト
-                If My.Computer.FileSystem.FileExists(thread + "\" + info.Num(hold)) Then
+                If My.Computer.FileSystem.FileExists(thread + "\" + info.Num(infoIndex)) Then
                     ' An existing page file is kept as the base. ExecMta is not run on it, and the
                     ' menu rules are not applied for this page.
-                    Using sr As New System.IO.StreamReader(thread + "\" + info.Num(hold), System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
+                    Using sr As New System.IO.StreamReader(thread + "\" + info.Num(infoIndex), System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
                         outlineText = sr.ReadToEnd()
                     End Using
                 Else
                     outlineText = mainText
-                    outlineText = ExecMta(outlineText, hold)
+                    outlineText = ExecMta(outlineText, infoIndex)
 
                     If Menu1Name <> "" Then
                         ' For each newly created page, the menu rules run on the folder's running
                         ' menu text. A folder's menu therefore collects the changes of all its new
                         ' pages and is written once.
-                        Menu1Text = ExecMtr(Menu1Text, Menu1User, Menu1Find, Menu1Replace, hold)
+                        Menu1Text = ExecMtr(Menu1Text, Menu1User, Menu1Find, Menu1Replace, infoIndex)
                     End If
                     If Menu2Name <> "" Then
-                        Menu2Text = ExecMtr(Menu2Text, Menu2User, Menu2Find, Menu2Replace, hold)
+                        Menu2Text = ExecMtr(Menu2Text, Menu2User, Menu2Find, Menu2Replace, infoIndex)
                     End If
 
                 End If
 
                 ' 拡張変換
-                outlineText = ExecMtr(outlineText, OutlineUser, OutlineFind, OutlineReplace, hold)
+                outlineText = ExecMtr(outlineText, OutlineUser, OutlineFind, OutlineReplace, infoIndex)
 
                 ' 本文変換
-                pos = IndexId.IndexOf(info.Id(hold))
+                pos = IndexId.IndexOf(info.Id(infoIndex))
                 ' Only ids in the page list get a body. Main rules run first, then the page's own
                 ' find/replace pair.
                 If pos >= 0 Then
                     bodyText = StrText(pos).ToString
                     If bodyText <> "" Then
-                        bodyText = ExecMtr(bodyText, MainUser, MainFind, MainReplace, hold)
+                        bodyText = ExecMtr(bodyText, MainUser, MainFind, MainReplace, infoIndex)
                     End If
 
                     If StrFind(pos).ToString <> "" Then
@@ -1795,7 +1795,7 @@ Public Class Form1
                 End If
 
                 ' ファイル出力
-                Using sw As New System.IO.StreamWriter(thread + "\" + info.Num(hold), False, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
+                Using sw As New System.IO.StreamWriter(thread + "\" + info.Num(infoIndex), False, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("tmpcode")))))
                     sw.Write(outlineText)
                 End Using
 
@@ -1825,12 +1825,12 @@ Public Class Form1
             ' 登録ファイル処理
             If MtaInfo("titlefile") <> Nothing Then
                 Using sw As New System.IO.StreamWriter(MtaInfo("titlefile").ToString, False, System.Text.Encoding.GetEncoding(CInt(CharCode(MtaInfo("titlecode")))))
-                    For hold = 0 To cnt
+                    For infoIndex = 0 To cnt
 
-                        If info.IsEdited(hold) = True Then
+                        If info.IsEdited(infoIndex) = True Then
                             ' One line per flagged entry, e.g. "p01","Intro","a/p01.html", written
                             ' with the titlecode encoding.
-                            bodyText = """" + info.Id(hold) + """,""" + info.Title(hold) + """,""" + info.Url(hold) + """"
+                            bodyText = """" + info.Id(infoIndex) + """,""" + info.Title(infoIndex) + """,""" + info.Url(infoIndex) + """"
                             sw.WriteLine(bodyText)
                         End If
 
@@ -1916,7 +1916,7 @@ Public Class Form1
                             ByVal InfoIndex As Integer) As String
 
         Dim Replacestr As String
-        Dim status As Integer
+        Dim ruleIndex As Integer
         Dim NewText As String
         Dim Userstr As String
         Dim FileStr As String
@@ -1925,15 +1925,15 @@ Public Class Form1
         'user : user defined variable
         '    find
         'replace
-        status = 0
+        ruleIndex = 0
 
         ' 置換情報コピー
         NewText = TargetText
 
         For Each findstr As String In Find
 
-            Userstr = User(status).ToString
-            Replacestr = Replace(status).ToString
+            Userstr = User(ruleIndex).ToString
+            Replacestr = Replace(ruleIndex).ToString
 
             ' UserID設定
             Userstr = Userstr.Replace("#idnum", _
@@ -2090,7 +2090,7 @@ Public Class Form1
                 NewText = NewText
             End Try
 
-            status = status + 1
+            ruleIndex = ruleIndex + 1
 
         Next
 
