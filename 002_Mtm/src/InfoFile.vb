@@ -11,16 +11,16 @@ Public Class InfoFile
 
     Function Open(ByVal FileName As String) As Boolean
         Dim accFile As String = FileName
-        Dim acNmData As String = ""
+        Dim tableName As String = ""
         ' A name may precede the path as "acs[name]" or "tbl[name]". For example,
         ' "tbl[Sheet1$]C:\a.xls" gives the name "Sheet1$" and the path "C:\a.xls".
         If Mid(accFile, 1, 4) = "acs[" Or Mid(accFile, 1, 4) = "tbl[" Then
-            Dim tyouhaku As Integer = InStr(accFile, "]")
+            Dim bracketPos As Integer = InStr(accFile, "]")
             ' Requiring "]" past position 5 means an empty prefix such as "tbl[]" is not stripped,
             ' and the whole string is then checked as a path.
-            If tyouhaku > 5 Then
-                acNmData = Mid(accFile, 5, tyouhaku - 5)
-                accFile = Mid(accFile, tyouhaku + 1)
+            If bracketPos > 5 Then
+                tableName = Mid(accFile, 5, bracketPos - 5)
+                accFile = Mid(accFile, bracketPos + 1)
             End If
         End If
 
@@ -39,7 +39,7 @@ Public Class InfoFile
                 connectAccdb = connectAccdb & accFile & ";Extended Properties='Excel 12.0;HDR=YES;IMEX=1;'"
                 ' Excel sheet names are wrapped in brackets for the query. Access table names are
                 ' used as given.
-                acNmData = "[" & acNmData & "]"
+                tableName = "[" & tableName & "]"
 
             Case ".mdb"
                 connectMdb = connectMdb & accFile
@@ -48,7 +48,7 @@ Public Class InfoFile
             Case Else
                 ' For text files the provider treats the folder as the database and the file name
                 ' as the table.
-                acNmData = Path.GetFileName(accFile)
+                tableName = Path.GetFileName(accFile)
                 accFile = Path.GetDirectoryName(accFile)
                 connectMdb = connectMdb & accFile & ";Extended Properties='Text;HDR=YES;FMT=Delimited'"
                 connectAccdb = connectAccdb & accFile & ";Extended Properties='Text;HDR=YES;FMT=Delimited'"
@@ -59,7 +59,7 @@ Public Class InfoFile
         Try
             dbCon.ConnectionString = connectMdb
             dbCmd.Connection = dbCon
-            dbCmd.CommandText = "SELECT ID, タイトル, URL, 編集 FROM " & acNmData
+            dbCmd.CommandText = "SELECT ID, タイトル, URL, 編集 FROM " & tableName
             dbAdp.SelectCommand = dbCmd
 
             ' Clearing first stops rows from an earlier Open piling up in the same table.
@@ -69,7 +69,7 @@ Public Class InfoFile
             Try
                 dbCon.ConnectionString = connectAccdb
                 dbCmd.Connection = dbCon
-                dbCmd.CommandText = "SELECT ID, タイトル, URL, 編集 FROM " & acNmData
+                dbCmd.CommandText = "SELECT ID, タイトル, URL, 編集 FROM " & tableName
                 dbAdp.SelectCommand = dbCmd
 
                 dbDat.Clear()

@@ -5,22 +5,22 @@ Public Class KanjiConverter
     ''' are dropped, and a final 0 adds nothing.
     ''' </summary>
     Public Shared Function suremoji(ByVal moji As String, ByVal mojitype As String) As String
-        Dim kaag As String = ""
-        Dim endhen As String
+        Dim negativePart As String = ""
+        Dim mainPart As String
         Dim lastchr As String
         If Len(moji) > 3 Then
-            endhen = henkan(Mid(moji, 1, 3), mojitype)
+            mainPart = henkan(Mid(moji, 1, 3), mojitype)
             lastchr = Right(moji, 1)
             If InStr("123456789", lastchr) = 0 Then
-                kaag = ""
+                negativePart = ""
             Else
-                kaag = henkan("-" & lastchr, mojitype)
+                negativePart = henkan("-" & lastchr, mojitype)
             End If
         Else
-            endhen = henkan(moji, mojitype)
-            kaag = ""
+            mainPart = henkan(moji, mojitype)
+            negativePart = ""
         End If
-        Return endhen & kaag
+        Return mainPart & negativePart
 
     End Function
 
@@ -28,8 +28,8 @@ Public Class KanjiConverter
     ''' Val reads the leading number, so non-numeric text becomes 0. Unknown styles return "".
     ''' </summary>
     Public Shared Function henkan(ByVal moji As String, ByVal mojitype As String) As String
-        Dim strO1() As String = {"十", "一", "二", "三", "四", "五", "六", "七", "八", "九"}
-        Dim strO2() As String = {"拾", "壱", "弐", "参", "四", "五", "六", "七", "八", "九"}
+        Dim kanjiDigits() As String = {"十", "一", "二", "三", "四", "五", "六", "七", "八", "九"}
+        Dim formalDigits() As String = {"拾", "壱", "弐", "参", "四", "五", "六", "七", "八", "九"}
 
         Dim sanji As String = ""
         Dim num As Integer
@@ -53,20 +53,20 @@ Public Class KanjiConverter
                 ' entries.
                 If num >= 100 Then
                     If num >= 200 Then
-                        sanji = sanji & strO1(Int(num / 100))
+                        sanji = sanji & kanjiDigits(Int(num / 100))
                     End If
                     sanji = sanji & "百"
                     num = num Mod 100
                 End If
                 If num >= 10 Then
                     If num >= 20 Then
-                        sanji = sanji & strO1(Int(num / 10))
+                        sanji = sanji & kanjiDigits(Int(num / 10))
                     End If
                     sanji = sanji & "十"
                     num = num Mod 10
                 End If
                 If num > 0 Then
-                    sanji = sanji & strO1(num)
+                    sanji = sanji & kanjiDigits(num)
                 End If
 
             Case "一二三", "一ニ三"
@@ -78,19 +78,19 @@ Public Class KanjiConverter
                 ' Digits are positional, with zeros shown as "０", and the hundreds digit appears
                 ' only from 100 up. For example, 105 gives 一０五 and 7 gives ０七.
                 If num >= 100 Then
-                    sanji = sanji & strO1(Int(num / 100))
+                    sanji = sanji & kanjiDigits(Int(num / 100))
                 End If
                 num = num Mod 100
                 If num < 10 Then
                     sanji = sanji & "０"
                 Else
-                    sanji = sanji & strO1(Int(num / 10))
+                    sanji = sanji & kanjiDigits(Int(num / 10))
                 End If
                 num = num Mod 10
                 If num = 0 Then
                     sanji = sanji & "０"
                 Else
-                    sanji = sanji & strO1(num)
+                    sanji = sanji & kanjiDigits(num)
                 End If
 
             Case "百弐拾参"
@@ -98,23 +98,23 @@ Public Class KanjiConverter
                     sanji = "ノ"
                     num = Math.Abs(num)
                 End If
-                ' This follows the "百二十三" rules but uses the formal digits of strO2.
+                ' This follows the "百二十三" rules but uses formalDigits.
                 If num >= 100 Then
                     If num >= 200 Then
-                        sanji = sanji & strO2(Int(num / 100))
+                        sanji = sanji & formalDigits(Int(num / 100))
                     End If
                     sanji = sanji & "百"
                     num = num Mod 100
                 End If
                 If num >= 10 Then
                     If num >= 20 Then
-                        sanji = sanji & strO2(Int(num / 10))
+                        sanji = sanji & formalDigits(Int(num / 10))
                     End If
                     sanji = sanji & "拾"
                     num = num Mod 10
                 End If
                 If num > 0 Then
-                    sanji = sanji & strO2(num)
+                    sanji = sanji & formalDigits(num)
                 End If
 
             Case "壱百弐拾参"
@@ -124,19 +124,19 @@ Public Class KanjiConverter
                 End If
                 ' Every place present is written with its digit, even 1, so 110 gives 壱百壱拾.
                 If num >= 100 Then
-                    sanji = sanji & strO2(Int(num / 100))
+                    sanji = sanji & formalDigits(Int(num / 100))
                     sanji = sanji & "百"
                     num = num Mod 100
                 End If
 
                 If num >= 10 Then
-                    sanji = sanji & strO2(Int(num / 10))
+                    sanji = sanji & formalDigits(Int(num / 10))
                     sanji = sanji & "拾"
                     num = num Mod 10
                 End If
 
                 If num > 0 Then
-                    sanji = sanji & strO2(num)
+                    sanji = sanji & formalDigits(num)
                 End If
         End Select
 
